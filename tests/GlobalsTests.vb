@@ -17,6 +17,7 @@ Public Class GlobalsTests
 
     <Fact>
     Public Sub NewValueIsToldOnceAndTheSameValueNotAtAll()
+        Assert.Equal(ChrW(160), CHAR_160(0))
         Dim newValue = CHAR_160 & "x"
         CHAR_160 = newValue
         CHAR_160 = newValue

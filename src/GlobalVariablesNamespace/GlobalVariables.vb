@@ -10,7 +10,7 @@ Namespace GlobalVariablesNamespace
         Private Delegate Sub PropertyChangedHandler(propertyName As String, propertyValue As Object)
         Private Event PropertyChanged As PropertyChangedHandler
 
-        Private _CHAR_160 As String = "\u00A0"
+        Private _CHAR_160 As String = ChrW(160)
 
         Public Property CHAR_160 As String
             Get
