@@ -26,17 +26,17 @@ Namespace GlobalVariablesNamespace
         End Property
 
         ''' <summary>
-        ''' newValue is the stored field. It takes value, and True is returned, only when the two
+        ''' field is the stored value. It takes value, and True is returned, only when the two
         ''' differ. Nothing counts as equal to Nothing.
         ''' </summary>
-        Friend Function SetIfChanged(Of T)(value As T, ByRef newValue As T) As Boolean
-            If value Is Nothing And newValue Is Nothing Then
+        Friend Function SetIfChanged(Of T)(value As T, ByRef field As T) As Boolean
+            If value Is Nothing And field Is Nothing Then
                 Return False
-            ElseIf value Is Nothing And newValue IsNot Nothing Then
-                newValue = value
+            ElseIf value Is Nothing And field IsNot Nothing Then
+                field = value
                 Return True
-            ElseIf Not value.Equals(newValue) Then
-                newValue = value
+            ElseIf Not value.Equals(field) Then
+                field = value
                 Return True
             End If
             Return False
